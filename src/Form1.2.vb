@@ -8,7 +8,7 @@ Imports System.Security.Cryptography
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
         If CheckBox3.Checked Then
             ' Unticking the other box fires its handler, which does nothing because it only acts
             ' when checked.
@@ -19,7 +19,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
         If CheckBox4.Checked Then
             CheckBox3.Checked = False
             For LO% = 0 To CheckedListBox2.Items.Count - 1
@@ -28,7 +28,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button26_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button26_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button26.Click
         On Error Resume Next
         If CheckedListBox2.Items.Count > 0 Then
             SaveFileDialog1.Filter = "txt文档 (*.txt)|*.txt|所有文件 (*.*)|*.*"
@@ -57,11 +57,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button28_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button28_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button28.Click
         RichTextBox1.Text = ""
     End Sub
 
-    Private Sub Button27_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button27_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button27.Click
         ' A query needs more than 6 characters of input.
         If RichTextBox1.Text.Length <= 6 Then Exit Sub
         TextBox18.Text = ""
@@ -123,7 +123,7 @@ Partial Public Class Form1
         TextBox19.Text = "查询完成"
     End Sub
 
-    Private Sub Button29_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button29_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button29.Click
         If TextBox20.Text.Length <= 6 Then Exit Sub
         Dim TD1 As New System.Threading.Thread(AddressOf YL)
         TD1.Start()
@@ -147,7 +147,7 @@ Partial Public Class Form1
         Button29.Enabled = True
     End Sub
 
-    Private Sub TextBox22_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox22_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox22.TextChanged
         On Error Resume Next
         Dim str2 As String
         Dim str4 As String
@@ -236,24 +236,24 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub CheckBox5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
         If Not TextBox22.Text.Length > 0 Then Exit Sub
         U_32(TextBox22.Text)
     End Sub
 
-    Private Sub CheckBox6_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox6_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
         If Not TextBox22.Text.Length > 0 Then Exit Sub
         U_16(TextBox22.Text)
     End Sub
 
-    Private Sub CheckBox7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
         ' This runs on every toggle, checked or unchecked. It decodes with the same ANSI encoding
         ' used when encoding. Text that is not valid Base64 makes FromBase64String throw.
         Dim b2 As Byte() = Convert.FromBase64String(TextBox30.Text)
         TextBox30.Text = System.Text.Encoding.Default.GetString(b2)
     End Sub
 
-    Private Sub Button31_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button31_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button31.Click
         If TextBox31.Text.Length <= 0 Then Exit Sub
         Dim TD1 As New System.Threading.Thread(AddressOf FL)
         TD1.Start()
@@ -383,12 +383,12 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button30_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button30_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button30.Click
         ListView4.Items.Clear()
         ListView5.Items.Clear()
     End Sub
 
-    Private Sub Button32_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button32_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button32.Click
         On Error Resume Next
         If ListView4.Items.Count > 0 Then
             SaveFileDialog1.Filter = "txt文档 (*.txt)|*.txt|所有文件 (*.*)|*.*"
@@ -412,7 +412,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button33_Click(ByVal sender As Object, ByVal e As System.EventArgs) '查排名
+    Private Sub Button33_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button33.Click '查排名
         ' Needs a keyword and a site address longer than 6 characters.
         If TextBox33.Text.Length > 0 And TextBox34.Text.Length > 6 Then
             Dim TD1 As New System.Threading.Thread(AddressOf PM)
@@ -461,12 +461,12 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button19_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button19.Click
         System.Diagnostics.Process.Start("http://link.webmaster-helper.example/")
     End Sub
 
 
-    Private Sub Button34_Click(ByVal sender As Object, ByVal e As System.EventArgs) '综合查询
+    Private Sub Button34_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button34.Click '综合查询
         If TextBox38.Text.Length <= 0 Then Exit Sub
         Dim TD1 As New System.Threading.Thread(AddressOf ZH)
         TD1.Start()
@@ -574,7 +574,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked Then
             Dim strs As String = My.Resources.TextFile1
             ' Each resource line becomes one YC entry, so a line that itself contains "#" is split

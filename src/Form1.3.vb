@@ -37,7 +37,7 @@ Partial Public Class Form1
     ''' Rewords TextBox45. It cuts the text into chunks, swaps each chunk for a randomly picked
     ''' match from YC, and shows the result in TextBox46.
     ''' </summary>
-    Private Sub Button36_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button36_Click_1(sender As Object, e As EventArgs) Handles Button36.Click
         On Error Resume Next
         ' Spaces are removed first so the breaks inserted below are the only separators.
         TextBox45.Text = TextBox45.Text.Replace(" ", "")
@@ -114,7 +114,7 @@ Partial Public Class Form1
         TextBox45.Text = TextBox45.Text.Replace(" ", "")
     End Sub
 
-    Private Sub Button35_Click(sender As Object, e As EventArgs)
+    Private Sub Button35_Click(sender As Object, e As EventArgs) Handles Button35.Click
         On Error Resume Next
         If ListView6.Items.Count > 0 Then
 
@@ -163,7 +163,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button37_Click(sender As Object, e As EventArgs)
+    Private Sub Button37_Click(sender As Object, e As EventArgs) Handles Button37.Click
         On Error Resume Next
         Dim cls As MyCls = New MyCls
         TextBox48.Text = cls.MidUrl(TextBox48.Text)
@@ -175,15 +175,15 @@ Partial Public Class Form1
         Label34.Text = "百度权重：" & Mid(svaddr, ata1, ata2 - ata1)
     End Sub
 
-    Private Sub Button18_Click(sender As Object, e As EventArgs)
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         Process.Start("http://tool.webtools.example")
     End Sub
 
-    Private Sub Button20_Click(sender As Object, e As EventArgs)
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         WebBrowser1.Navigate("http://www.webtools.example/ad2.html")
     End Sub
 
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         On Error Resume Next
         ' Scrolling starts only once AD holds at least two entries.
         If UBound(AD) > 0 Then
@@ -193,7 +193,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Timer3_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         On Error Resume Next
         LinkLabel1.Text = AD(AD_i)
         LinkLabel1.Left = LinkLabel1.Left + 1
@@ -209,7 +209,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Hovering the link pauses the scroll, and moving over the form resumes it.
     ''' </summary>
-    Private Sub LinkLabel1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub LinkLabel1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles LinkLabel1.MouseMove
         Timer3.Stop()
     End Sub
 
@@ -217,7 +217,7 @@ Partial Public Class Form1
         Timer3.Start()
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         On Error Resume Next
         Dim s As String = LinkLabel1.Text
         ' The address is the text after the first space. With no space, IndexOf gives -1, au is 0,

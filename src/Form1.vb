@@ -8,7 +8,7 @@ Partial Public Class Form1
     '*******************************************
     '                     PLBA                                    '
     '*******************************************
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         ' Any failing line is skipped and the next one runs, so a cancelled dialog or unreadable
         ' file leaves the box unchanged instead of raising.
         On Error Resume Next
@@ -39,7 +39,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         On Error Resume Next
         If TextBox6.Text.Length < 5 Then MsgBox("空域名列表，不能查询！", 0, "提示") : Exit Sub
         TextBox2.Text = "正在查询备案信息,请耐心等候..."
@@ -110,7 +110,7 @@ Partial Public Class Form1
     '*******************************************
     '                     备案查询                         '
     '*******************************************
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         On Error Resume Next
         SaveFileDialog1.Filter = "txt文档 (*.txt)|*.txt|所有文件 (*.*)|*.*"
         SaveFileDialog1.RestoreDirectory = True '该值确定是否在对话框关闭之前恢复当前目录。
@@ -139,7 +139,7 @@ Partial Public Class Form1
     '*******************************************
     '                     托盘                         '
     '*******************************************
-    Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
         ' Double-clicking the tray icon, or right-clicking it, brings the window back and hides
         ' the icon.
         Me.NotifyIcon1.Visible = False
@@ -147,7 +147,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub NotifyIcon1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub NotifyIcon1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             NotifyIcon1.Visible = False
             Me.Show()
@@ -156,17 +156,17 @@ Partial Public Class Form1
 
 
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
         On Error Resume Next
         ' Ends the process at once, including any running lookup threads.
         Environment.Exit(0)
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
         System.Diagnostics.Process.Start("http://bbs.webtools.example")
     End Sub
 
-    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
         System.Diagnostics.Process.Start("http://www.webtools.example")
     End Sub
 
@@ -174,7 +174,7 @@ Partial Public Class Form1
     '*******************************************
     '                     Whois查询                         '
     '*******************************************
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         On Error Resume Next
 
         If TextBox3.Text.Length > 7 Then
@@ -232,7 +232,7 @@ Partial Public Class Form1
     '                     到期域名删除                         '
     '*******************************************
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         On Error Resume Next
         If TextBox9.Text.Length > 3 Then
             TextBox9.Text = TextBox9.Text.ToLower
@@ -281,7 +281,7 @@ Partial Public Class Form1
         ByteToStr = Chartset
     End Function
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' Resetting the other box to its placeholder, which has no "-", lets Button15 tell which
         ' list was fetched last.
         ComboBox2.Text = "CN到期域名删除列表"
@@ -291,7 +291,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ComboBox1.Text = "国际到期域名删除列表"
         If MsgBox("是否要查询" & ComboBox2.Text & "到期删除的.cn域名列表？", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
             Dim b As New Thread(AddressOf CN)
@@ -360,7 +360,7 @@ Partial Public Class Form1
         ComboBox2.Enabled = True
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         On Error Resume Next
         If TextBox10.Text.Length > 10 Then
             SaveFileDialog1.Filter = "txt文档 (*.txt)|*.txt|所有文件 (*.*)|*.*"
@@ -388,7 +388,7 @@ Partial Public Class Form1
     '*******************************************
     '                     关键词密度检测                         '
     '*******************************************
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         On Error Resume Next
         If TextBox12.Text.Length < 6 Then MsgBox("请输入正确的域名！", 0, "提示") : Exit Sub
         If TextBox13.Text.Length < 1 Then MsgBox("不能查询空关键词！", 0, "提示") : Exit Sub
@@ -474,7 +474,7 @@ Partial Public Class Form1
         GB2312 = Result
     End Function
 
-    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         If TextBox15.Text.Length > 1 Then
             Dim b As New Thread(AddressOf BD)
             b.Start()
