@@ -192,10 +192,8 @@ Partial Public Class Form1
 
     Private Function HASHMD5(strSource As String, Code As Int16) As String
         On Error Resume Next
-        Dim Nom As New System.Text.ASCIIEncoding
-        ' ASCIIEncoding turns every non-ASCII character into "?", so any Chinese text hashes as
-        ' question marks.
-        Dim ClearBytes() As Byte = Nom.GetBytes(strSource)
+        ' Hashed in the default code page, as the URL, ASC and Base64 boxes beside it encode.
+        Dim ClearBytes() As Byte = System.Text.Encoding.Default.GetBytes(strSource)
         Dim hashedbyte() As Byte = CType(CryptoConfig.CreateFromName("MD5"), HashAlgorithm).ComputeHash(ClearBytes)
         HASHMD5 = ""
         Select Case Code

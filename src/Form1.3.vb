@@ -238,4 +238,68 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' The menu: each button shows the panel whose name ends in its number (GroupBox_n1 for
+    ''' Button1, GroupBox_10 for Button10, GroupBo_12 for Button12) and hides the other panels.
+    ''' </summary>
+    Private Sub Menu_Click(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, _
+            Button7.Click, Button8.Click, Button9.Click, Button10.Click, Button11.Click, Button12.Click, Button17.Click, Button20.Click
+        Dim N As String = CType(sender, Button).Name.Substring(6)
+        For Each Panel As Control In Controls
+            If Panel.Name Like "GroupBo*_*" Then Panel.Visible = Panel.Name Like "GroupBo*_" & N Or Panel.Name Like "GroupBo*_n" & N
+        Next
+    End Sub
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' COM, CN and Button15 read the chosen date from the box: today and the six days after.
+        For I As Integer = 0 To 6
+            ComboBox1.Items.Add(Format(Today.AddDays(I), "yyyy-MM-dd"))
+            ComboBox2.Items.Add(Format(Today.AddDays(I), "yyyy-MM-dd"))
+        Next
+        ' The result lists show one column per sub-item, headed as their exports label them.
+        Columns(ListView1, "序号", "百度排序", "关键词")
+        Columns(ListView3, "序号", "序列", "主办单位", "性质", "备案号", "网站名称", "首页网址", "审核时间")
+        Columns(ListView4, "序号", "查询域名", "百度收录", "必应收录", "谷歌收录", "搜搜收录", "雅虎收录", "有道收录")
+        Columns(ListView5, "序号", "查询域名", "百度反链", "必应反链", "谷歌反链", "搜搜反链", "雅虎反链", "有道反链")
+        Columns(ListView6, "", "", "当日排名", "排名变化", "一周排名", "排名变化", "一月排名", "排名变化", "三月排名", "排名变化")
+        Columns(ListView7, "", "百度 收录/反链", "必应 收录/反链", "谷歌 收录/反链", "搜搜 收录/反链", "雅虎 收录/反链", "有道 收录/反链")
+        Dim TD1 As New System.Threading.Thread(AddressOf LoadAD)
+        TD1.Start()
+    End Sub
+
+    Private Sub Columns(ByVal List As ListView, ByVal ParamArray Heads() As String)
+        List.View = View.Details
+        ' The item text of ListView6 and ListView7 stays empty, so their first column takes no room.
+        Dim Shown As Integer = If(Heads(0) = "", Heads.Length - 1, Heads.Length)
+        For Each Head As String In Heads
+            List.Columns.Add(Head, If(List.Columns.Count = 0 And Head = "", 0, List.ClientSize.Width \ Shown))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Loads the ad list beside the partners page, one "title address" a line, for the marquee
+    ''' that Timer2 starts.
+    ''' </summary>
+    Private Sub LoadAD()
+        On Error Resume Next
+        Dim cls As MyCls = New MyCls
+        AD = Split(Trim(cls.GetBody("http://www.webtools.example/ad.txt")), vbCrLf)
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        Label3.Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
+    End Sub
+
+    ''' <summary>
+    ''' Closing the window hides it to the tray, where NotifyIcon1 brings it back; Label1 (安全退出)
+    ''' ends the program.
+    ''' </summary>
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+            NotifyIcon1.Visible = True
+        End If
+    End Sub
+
 End Class

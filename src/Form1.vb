@@ -23,9 +23,7 @@ Partial Public Class Form1
         If OpenFileDialog1.FileName <> "" Then
             ' The file is read in the system default code page, not UTF-8.
             Str = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.Default)
-            ' A String passed to String.Split is taken as its first character, so lines split on
-            ' the carriage return and every piece after the first keeps a leading line feed.
-            Ss = Str.Split(vbCrLf)
+            Ss = Split(Str, vbCrLf)
             Str = ""
             Dim Sc As New MyCls
             For I = 0 To UBound(Ss)
@@ -46,11 +44,26 @@ Partial Public Class Form1
         ' The button stays disabled until PLBA finishes, so only one batch runs at a time.
         Button23.Enabled = False
         TextBox6.Text = TextBox6.Text.ToLower
+        BAList = TextBox6.Text
 
         Dim b As New Thread(AddressOf PLBA)
         b.Start()
 
     End Sub
+
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+        ' The one domain in TextBox1 goes through PLBA as a list of one line; TextBox6 keeps the
+        ' imported list.
+        Dim Sc As New MyCls
+        BAList = Sc.MidUrl(TextBox1.Text).ToLower
+        TextBox2.Text = "正在查询备案信息,请耐心等候..."
+        Button23.Enabled = False
+        Dim b As New Thread(AddressOf PLBA)
+        b.Start()
+    End Sub
+
+    ''' <summary>The domains that PLBA queries, one a line.</summary>
+    Private BAList As String
 
     ''' <summary>
     ''' Runs on a worker thread. Any failing line is skipped, so the final status and button
@@ -59,11 +72,10 @@ Partial Public Class Form1
     Private Sub PLBA()
         On Error Resume Next
         Dim Sc As New MyCls, ArrayList As New ArrayList
-        Dim Ss() As String = TextBox6.Text.Split(vbCrLf)
+        Dim Ss() As String = Split(BAList, vbCrLf)
         ListView3.Items.Clear()
         For I = 0 To UBound(Ss)
-            ' Skips blank or near-blank lines; the length includes the line feed left by the
-            ' split.
+            ' Skips blank or near-blank lines.
             If Ss(I).Length > 3 Then
                 Dim Str = Sc.GetBody("http://icp.siter.cn/siternew.asp?icp=" & Ss(I))
                 ' Quotes are removed and both "\>" and "<br>" become "#", so each cell's value is

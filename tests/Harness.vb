@@ -1,24 +1,46 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>All tests share the one start of the program, which ends after the last of them.</summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramEnd)
+End Class
+
+Public Class ProgramEnd
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        [Exit]()
+    End Sub
+End Class
+
 ''' <summary>
 ''' The program, started once through its own entry point. Every window of the tests lives on the
 ''' UI thread of that start, and is used through it as a user would.
 ''' </summary>
 Public Module Program
     Private Started As Form1
+    Private UI As Threading.Thread
 
     ''' <summary>The main window that the program's start opened.</summary>
     Public Function MainForm() As Form1
         If Started Is Nothing Then
-            Dim UI As New Threading.Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
+            UI = New Threading.Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
             UI.SetApartmentState(Threading.ApartmentState.STA)
             UI.IsBackground = True
             UI.Start()
-            WaitFor(Function() Application.OpenForms.Count > 0 AndAlso Application.OpenForms(0).Visible)
+            WaitFor(Function() Application.OpenForms.Count > 0 AndAlso Application.OpenForms(0).Visible AndAlso Application.OpenForms(0).IsHandleCreated)
             Started = CType(Application.OpenForms(0), Form1)
         End If
         Return Started
     End Function
+
+    ''' <summary>Ends the program's message loop, so the test run can end.</summary>
+    Public Sub [Exit]()
+        If Started Is Nothing Then Return
+        Run(Sub() Application.ExitThread())
+        UI.Join()
+    End Sub
 
     Public Function Run(Of T)(ByVal Fn As Func(Of T)) As T
         Return CType(MainForm().Invoke(Fn), T)
@@ -26,6 +48,11 @@ Public Module Program
 
     Public Sub Run(ByVal Act As Action)
         MainForm().Invoke(Act)
+    End Sub
+
+    ''' <summary>Posts an action to the UI thread, as a user's click is, so the test can answer a dialog it opens.</summary>
+    Public Sub Post(ByVal Act As Action)
+        MainForm().BeginInvoke(Act)
     End Sub
 
     Public Sub WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 60)
@@ -42,7 +69,7 @@ Public Module Program
         WaitFor(Function()
                     Found = Run(Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(F) F.GetType().Name = TypeName AndAlso F.Visible))
                     Return Found IsNot Nothing
-                End Function)
+                End Function, 5)
         Return Found
     End Function
 
@@ -54,6 +81,29 @@ Public Module Program
                        Box.Controls.OfType(Of Button)().First(Function(B) B.Text = Result.ToString()).PerformClick()
                        Return Text
                    End Function)
+    End Function
+
+    ''' <summary>Answers the open file dialog Box with the file at Path, as a user types it and clicks its button.</summary>
+    Public Sub Choose(ByVal Box As FileDialog, ByVal Path As String)
+        Dialog("DialogForm")
+        Run(Sub()
+                CType(DialogField(Box, "fileNameComboBox"), ComboBox).Text = Path
+                CType(DialogField(Box, "openSaveButton"), Button).PerformClick()
+            End Sub)
+    End Sub
+
+    Private Function DialogField(ByVal Box As FileDialog, ByVal Name As String) As Object
+        Return GetType(FileDialog).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box)
+    End Function
+
+    ''' <summary>Raises an event the way the window system does, through the protected On... method that raises it.</summary>
+    Public Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
+        Run(Sub() Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Args}))
+    End Sub
+
+    ''' <summary>A path for a file that a test writes, not there yet.</summary>
+    Public Function NewFile() As String
+        Return IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
     End Function
 End Module
 
@@ -71,9 +121,8 @@ Public Class Window
                 End Function)
     End Sub
 
-    ''' <summary>Clicks a button as a user does: the click is posted, so the test can answer a dialog it opens.</summary>
     Public Sub Click(ByVal Target As Button)
-        F.BeginInvoke(New Action(AddressOf Target.PerformClick))
+        Post(AddressOf Target.PerformClick)
     End Sub
 
     Public Function Read(ByVal Box As Control) As String
@@ -84,12 +133,19 @@ Public Class Window
         Run(Sub() Box.Text = Text)
     End Sub
 
-    ''' <summary>Waits until the status box shows Status, the end of a lookup.</summary>
-    Public Sub WaitStatus(ByVal Box As Control, ByVal Status As String)
-        WaitFor(Function() Read(Box) = Status)
+    ''' <summary>Waits until the status box shows Status and, where given, the lookup has enabled its button again.</summary>
+    Public Sub WaitStatus(ByVal Box As Control, ByVal Status As String, Optional ByVal Again As Button = Nothing)
+        WaitFor(Function() Read(Box) = Status AndAlso (Again Is Nothing OrElse Run(Function() Again.Enabled)))
     End Sub
 
+    ''' <summary>
+    ''' Hides the window. It is kept, not disposed: Mono's GDI+ may crash when fonts are freed on
+    ''' the finalizer thread while the UI thread makes new ones.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Run(Sub() F.Dispose())
+        Run(Sub() F.Hide())
+        Kept.Add(F)
     End Sub
+
+    Private Shared ReadOnly Kept As New List(Of Form1)
 End Class

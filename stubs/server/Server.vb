@@ -147,7 +147,7 @@ Module Server
     ''' <summary>The value of one name in a query string, percent-decoded as UTF-8; "" when absent.</summary>
     Private Function Param(ByVal Query As String, ByVal Name As String) As String
         For Each Pair As String In Query.Split("&"c)
-            If Pair.StartsWith(Name & "=") Then Return Uri.UnescapeDataString(Pair.Substring(Name.Length + 1)).Trim()
+            If Pair.StartsWith(Name & "=") Then Return Uri.UnescapeDataString(Pair.Substring(Name.Length + 1))
         Next
         Return ""
     End Function
@@ -200,7 +200,7 @@ Module Server
         If Missing(Domain) Then Return Page("备案查询", "<p>没有符合条件的记录</p>")
         Dim Site As String = Name(Domain)
         Dim Values() As String = {Site & "网络科技有限公司", If(Num("kind" & Domain, 2) = 0, "企业", "个人"), _
-            "京ICP备" & (10000000 + Num("icp" & Domain, 89999999)) & "号", Site & "网", "www." & Domain, _
+            "京ICP备" & (10000000 + Num("icp" & Domain, 89999999)) & "号", Site & "网", If(Domain.StartsWith("www."), Domain, "www." & Domain), _
             Format(Registered(Domain).AddDays(30), "yyyy-MM-dd")}
         Dim Heads() As String = {"主办单位名称", "主办单位性质", "网站备案/许可证号", "网站名称", "网站首页网址", "审核时间"}
         ' Each cell is a line of its own, escaped for document.write: the program reads the text
