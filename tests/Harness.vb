@@ -107,19 +107,9 @@ Public Module Program
     End Function
 End Module
 
-''' <summary>A main window of the program, opened on the program's UI thread for one test.</summary>
+''' <summary>The program's main window, as the tests use it: every test sets the inputs it reads.</summary>
 Public Class Window
-    Implements IDisposable
-
-    Public ReadOnly F As Form1
-
-    Public Sub New()
-        F = Run(Function()
-                    Dim Form As New Form1
-                    Form.Show()
-                    Return Form
-                End Function)
-    End Sub
+    Public ReadOnly F As Form1 = MainForm()
 
     Public Sub Click(ByVal Target As Button)
         Post(AddressOf Target.PerformClick)
@@ -137,15 +127,4 @@ Public Class Window
     Public Sub WaitStatus(ByVal Box As Control, ByVal Status As String, Optional ByVal Again As Button = Nothing)
         WaitFor(Function() Read(Box) = Status AndAlso (Again Is Nothing OrElse Run(Function() Again.Enabled)))
     End Sub
-
-    ''' <summary>
-    ''' Hides the window. It is kept, not disposed: Mono's GDI+ may crash when fonts are freed on
-    ''' the finalizer thread while the UI thread makes new ones.
-    ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Run(Sub() F.Hide())
-        Kept.Add(F)
-    End Sub
-
-    Private Shared ReadOnly Kept As New List(Of Form1)
 End Class
