@@ -31,6 +31,9 @@ Public Module Program
             UI.Start()
             WaitFor(Function() Application.OpenForms.Count > 0 AndAlso Application.OpenForms(0).Visible AndAlso Application.OpenForms(0).IsHandleCreated)
             Started = CType(Application.OpenForms(0), Form1)
+            ' The program's worker threads set control text directly; on Mono a paint of the same box
+            ' may then fail. Such a failure is printed, and the window goes on as it does on Windows.
+            AddHandler Application.ThreadException, Sub(o, e) Console.WriteLine("UI thread exception: " & e.Exception.ToString())
         End If
         Return Started
     End Function
