@@ -104,6 +104,11 @@ Public Module Program
         Run(Sub() Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Args}))
     End Sub
 
+    ''' <summary>The texts of a list's rows, a row's sub-items in order.</summary>
+    Public Function Cells(ByVal List As ListView) As String()()
+        Return Run(Function() List.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(S) S.Text).ToArray()).ToArray())
+    End Function
+
     ''' <summary>A path for a file that a test writes, not there yet.</summary>
     Public Function NewFile() As String
         Return IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")

@@ -1,9 +1,5 @@
 <Collection("Program")>
 Public Class LookupTests
-    Private Shared Function Cells(ByVal List As ListView) As String()()
-        Return Run(Function() List.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(S) S.Text).ToArray()).ToArray())
-    End Function
-
     Private Shared Function Export(ByVal W As Window, ByVal Button As Button) As String
         Dim Path As String = NewFile()
         W.Click(Button)
