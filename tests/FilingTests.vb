@@ -17,11 +17,7 @@ Public Class FilingTests
         Assert.Matches("^\d{4}-\d\d-\d\d$", Rows(0)(7))
         Assert.Equal("www.example.org", Rows(1)(6))
 
-        Dim Path As String = NewFile()
-        W.Click(W.F.Button13)
-        Choose(W.F.SaveFileDialog1, Path)
-        Assert.Contains(Path, Answer())
-        Dim Text As String = IO.File.ReadAllText(Path)
+        Dim Text As String = W.Export(W.F.Button13)
         Assert.Contains("序列：2" & vbCrLf, Text)
         Assert.Contains("备案号：" & Rows(0)(4) & vbCrLf, Text)
         Assert.Contains("首页网址：www.example.org" & vbCrLf, Text)

@@ -131,6 +131,15 @@ Public Class Window
         Run(Sub() Box.Text = Text)
     End Sub
 
+    ''' <summary>Clicks an export button, saves to a new file through its dialog, answers the message, and returns what was written.</summary>
+    Public Function Export(ByVal Button As Button) As String
+        Dim Path As String = NewFile()
+        Click(Button)
+        Choose(F.SaveFileDialog1, Path)
+        Assert.Contains(Path, Answer())
+        Return IO.File.ReadAllText(Path)
+    End Function
+
     ''' <summary>Waits until the status box shows Status and, where given, the lookup has enabled its button again.</summary>
     Public Sub WaitStatus(ByVal Box As Control, ByVal Status As String, Optional ByVal Again As Button = Nothing)
         WaitFor(Function() Read(Box) = Status AndAlso (Again Is Nothing OrElse Run(Function() Again.Enabled)))

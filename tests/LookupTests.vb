@@ -1,13 +1,5 @@
 <Collection("Program")>
 Public Class LookupTests
-    Private Shared Function Export(ByVal W As Window, ByVal Button As Button) As String
-        Dim Path As String = NewFile()
-        W.Click(Button)
-        Choose(W.F.SaveFileDialog1, Path)
-        Assert.Contains(Path, Answer())
-        Return IO.File.ReadAllText(Path)
-    End Function
-
     <Fact>
     Public Sub SiteOverviewGathersEveryFigureAndExportsThem()
         Dim W As New Window
@@ -29,7 +21,7 @@ Public Class LookupTests
         Dim Counts As String() = Cells(W.F.ListView7).Single()
         Assert.All(Counts.Skip(1), Sub(Pair) Assert.Matches("^\d+/\d+$", Pair))
 
-        Dim Text As String = Export(W, W.F.Button35)
+        Dim Text As String = W.Export(W.F.Button35)
         Assert.StartsWith("域名： www.example.com" & vbCrLf, Text)
         Assert.Contains("1、流量统合排名    当日排名：" & Alexa(0)(2) & "    排名变化：", Text)
         Assert.Contains("有道 收录/反链：" & Counts(6), Text)
@@ -85,7 +77,7 @@ Public Class LookupTests
         Assert.False(Run(Function() W.F.CheckBox3.Checked))
 
         Run(Sub() W.F.CheckBox3.Checked = True)
-        Dim Text As String = Export(W, W.F.Button26)
+        Dim Text As String = W.Export(W.F.Button26)
         Assert.Equal(Related.Length, Split(Text, "相关热门关键词：").Length - 1)
         Assert.Contains("百度排序：1    关键词：" & Titles(0)(2) & vbCrLf, Text)
     End Sub
@@ -103,7 +95,7 @@ Public Class LookupTests
             Assert.All(Row.Skip(2), Sub(N) Assert.Matches("^\d+$", N))
             Assert.Contains(Row.Skip(2), Function(N) N <> "0")
         Next
-        Dim Text As String = Export(W, W.F.Button32)
+        Dim Text As String = W.Export(W.F.Button32)
         Assert.StartsWith("1  查询域名：www.example.com  百度收录：" & Cells(W.F.ListView4)(0)(2) & "  必应收录：", Text)
         Assert.Contains("有道反链：" & Cells(W.F.ListView5)(0)(7) & vbCrLf, Text)
         W.Click(W.F.Button30)
