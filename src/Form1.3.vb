@@ -65,7 +65,9 @@ Partial Public Class Form1
             Dim sArr() As String
             '客户段文本
             Dim SHU As String = TextBox45.Text
-            sArr = SHU.Split(" "c)
+            ' Empty chunks are left out: a break inserted at the very end of the text would otherwise
+            ' give one, and "" & "=" is found in every library line.
+            sArr = SHU.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
             Dim svaddr, sv As String
             Dim Ifind, i, j As Integer
             svaddr = ""
