@@ -45,7 +45,7 @@ Public Class TextTests
         Assert.Equal("一二三", W.Read(W.F.TextBox46))
         ' Four characters: one cut in three lands on the end of the text, which must add nothing.
         W.Type(W.F.TextBox45, "一二三四")
-        For n = 1 To 20
+        For I As Integer = 1 To 20
             Run(Sub() W.F.Button36.PerformClick())
             Assert.Equal("一二三四", W.Read(W.F.TextBox46))
         Next
