@@ -53,6 +53,8 @@ Partial Public Class Form1
                 Print(1, "百度排序：" & ListView1.Items.Item(i%).SubItems(1).Text & "    关键词：" & ListView1.Items.Item(i%).SubItems(2).Text & vbCrLf)
             Next
             FileClose(1)
+            ' Any failed line above, from opening the file to the last row, leaves Err set.
+            If Err.Number <> 0 Then MsgBox("未能导出到""" & SaveFileDialog1.FileName & """", MsgBoxStyle.OkOnly, "提示") : Exit Sub
             MsgBox("已经成功导出到""" & SaveFileDialog1.FileName & """", MsgBoxStyle.OkOnly, "提示")
         End If
     End Sub
@@ -138,8 +140,8 @@ Partial Public Class Form1
         TextBox20.Text = MyCls1.MidUrl(TextBox20.Text)
         Dim yh As String = MyCls1.Link(TextBox20.Text)
         RichTextBox1.Text = yh
-        ' BZ must be set before PR runs and cleared after, so a later Button27 query writes to
-        ' TextBox18 again.
+        ' BZ is set on this thread only, for the PR call below, and cleared after; a Button27 query
+        ' on its own thread writes to TextBox18 meanwhile.
         BZ = "YL"
         PR()
         TextBox21.Text = "检查完成"
@@ -245,8 +247,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CheckBox7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
-        ' This runs on every toggle, checked or unchecked. It decodes with the same ANSI encoding
-        ' used when encoding. Text that is not valid Base64 makes FromBase64String throw.
+        ' Ticking decodes with the same ANSI encoding used when encoding, and unticking encodes the
+        ' text back. Text that is not valid Base64 makes FromBase64String throw.
+        If Not CheckBox7.Checked Then TextBox30.Text = Convert.ToBase64String(System.Text.Encoding.Default.GetBytes(TextBox30.Text)) : Exit Sub
         Dim b2 As Byte() = Convert.FromBase64String(TextBox30.Text)
         TextBox30.Text = System.Text.Encoding.Default.GetString(b2)
     End Sub
@@ -368,9 +371,9 @@ Partial Public Class Form1
         startnum = strs.IndexOf("共约") + 2
         endnum = strs.IndexOf("条结果", startnum)
         strs = strs.Substring(startnum, endnum - startnum)
-        ' This strips the "万" unit instead of commas, so "3万" becomes 3.
-        strs = strs.Replace("万", "")
-        Item2.SubItems.Add(Val(strs))
+        ' The count may be in units of 万 (ten thousand): "3.5万" is 35000.
+        strs = strs.Replace(",", "")
+        Item2.SubItems.Add(Val(strs) * If(InStr(strs, "万") > 0, 10000, 1))
 
 
         ListView5.Items.Add(Item2)
@@ -406,6 +409,8 @@ Partial Public Class Form1
                 Print(1, ListView5.Items.Item(i%).SubItems(0).Text & "  查询域名：" & ListView5.Items.Item(i%).SubItems(1).Text & "  百度反链：" & ListView5.Items.Item(i%).SubItems(2).Text & "  必应反链：" & ListView5.Items.Item(i%).SubItems(3).Text & "  谷歌反链：" & ListView5.Items.Item(i%).SubItems(4).Text & "  搜搜反链：" & ListView5.Items.Item(i%).SubItems(5).Text & "  雅虎反链：" & ListView5.Items.Item(i%).SubItems(6).Text & "  有道反链：" & ListView5.Items.Item(i%).SubItems(7).Text & vbCrLf)
             Next
             FileClose(1)
+            ' Any failed line above, from opening the file to the last row, leaves Err set.
+            If Err.Number <> 0 Then MsgBox("未能导出到""" & SaveFileDialog1.FileName & """", MsgBoxStyle.OkOnly, "提示") : Exit Sub
             MsgBox("已经成功导出到""" & SaveFileDialog1.FileName & """", MsgBoxStyle.OkOnly, "提示")
         End If
     End Sub
@@ -445,7 +450,10 @@ Partial Public Class Form1
         ' 18 is the marker's length. When it is missing, IndexOf gives -1 and startnum is 17, so
         ' "> 18" separates a missing marker from a found one.
         startnum = strs.IndexOf("第<font color=red> ") + 18
-        If startnum > 18 Then
+        ' A request that fails or times out is reported as such, not as a missing rank.
+        If Http.status <> 200 Then
+            strs = "查询失败"
+        ElseIf startnum > 18 Then
             endnum = strs.IndexOf(" </", startnum)
             strs = "百度排名第" & strs.Substring(startnum, endnum - startnum) & "位"
         Else

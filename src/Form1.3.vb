@@ -95,13 +95,14 @@ Partial Public Class Form1
                         Ifind = 1
                     End If
                 Next
-                Dim sRand As New Random
+                ' The run's one generator: generators made in the same tick would repeat their picks.
+                Dim sRand As Random = rnd
                 Dim iRn As Integer
                 iRn = sRand.Next(List.Count)
                 sv = List(iRn)
                 ' A chunk with no match is kept as it was.
                 If Ifind = 0 Then
-                    svaddr = svaddr & sArr(i) & " "
+                    sv = sArr(i)
                 End If
                 svaddr = svaddr & sv & " "
             Next
@@ -160,6 +161,8 @@ Partial Public Class Form1
                 Print(1, TextBox43.Text & vbCrLf)
                 Print(1, TextBox44.Text & vbCrLf)
                 FileClose(1)
+                ' Any failed line above, from opening the file to the last row, leaves Err set.
+                If Err.Number <> 0 Then MsgBox("未能导出到""" & SaveFileDialog1.FileName & """", , "提示") : Exit Sub
                 MsgBox("已经成功导出到""" & SaveFileDialog1.FileName & """", , "提示")
             End If
         End If
@@ -173,6 +176,8 @@ Partial Public Class Form1
         ' InStr is 1-based and the marker is five characters long, so ata1 points just past it.
         ' The score is the text up to the next "-", so "百度权重为3-" gives "3".
         Dim ata1 As Integer = InStr(svaddr, "百度权重为") + 5
+        ' No marker, or no page at all, leaves ata1 at 5, and no weight is shown.
+        If ata1 = 5 Then Label34.Text = "百度权重：-" : Exit Sub
         Dim ata2 As Integer = InStr(ata1, svaddr, "-", CompareMethod.Text)
         Label34.Text = "百度权重：" & Mid(svaddr, ata1, ata2 - ata1)
     End Sub

@@ -2027,6 +2027,6 @@ Partial Class Form1
     Friend WithEvents Button37 As System.Windows.Forms.Button
     Friend WithEvents GroupBox_20 As System.Windows.Forms.GroupBox
     Friend WithEvents 域名列表 As System.Windows.Forms.Label
-    ''' <summary>Set to "YL" while YL runs PR, so PR writes to the friend-link box.</summary>
-    Private BZ As String
+    ''' <summary>Set to "YL" on YL's own thread while it runs PR, so PR writes to the friend-link box; a Button27 query on its own thread still sees it empty.</summary>
+    <ThreadStatic> Private Shared BZ As String
 End Class

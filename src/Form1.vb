@@ -144,6 +144,8 @@ Partial Public Class Form1
                           "审核时间：" & ListView3.Items(I).SubItems(7).Text & vbCrLf & vbCrLf)
             Next
             FileClose(1)
+            ' Any failed line above, from opening the file to the last row, leaves Err set.
+            If Err.Number <> 0 Then MsgBox("未能导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示") : Exit Sub
             MsgBox("已经成功导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示")
         End If
     End Sub
@@ -315,6 +317,8 @@ Partial Public Class Form1
         On Error Resume Next
         TextBox7.Text = "正在查询,根据数据量大小需要1秒-1分钟,请耐心等候..."
         TextBox10.Text = ""
+        ComboBox1.Enabled = False
+        ComboBox2.Enabled = False
         Dim Sc As New MyCls
         Dim A_%, L_%
         Dim Str = Sc.GetBody("http://domain.webmasterhome.cn/com/" & ComboBox1.Text & ".asp")
@@ -346,6 +350,8 @@ Partial Public Class Form1
 
         TextBox10.Text = Str.ToLower
         TextBox7.Text = "查询完成"
+        ComboBox1.Enabled = True
+        ComboBox2.Enabled = True
     End Sub
 
     Private Sub CN()
@@ -392,6 +398,8 @@ Partial Public Class Form1
                 FileOpen(1, SaveFileDialog1.FileName, OpenMode.Output)
                 Print(1, TextBox10.Text)
                 FileClose(1)
+                ' Any failed line above, from opening the file to the last row, leaves Err set.
+                If Err.Number <> 0 Then MsgBox("未能导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示") : Exit Sub
                 MsgBox("已经成功导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示")
             End If
         End If
@@ -422,6 +430,7 @@ Partial Public Class Form1
             Application.DoEvents()
         Loop Until BrowWww.ReadyState = WebBrowserReadyState.Complete
         H_Text = BrowWww.Document.Body.InnerText
+        BrowWww.Dispose()
         Tmp = 1
 
         Def = TextBox13.Text
@@ -537,9 +546,9 @@ Partial Public Class Form1
             For III = 0 To UBound(Ss2) - 1
                 Str3 = Str3 & Ss2(III) & "#/#"
             Next
-            ' Only text after "下一页" is kept from the accumulated terms.
+            ' Where "下一页" is among the accumulated terms, only text after it is kept.
             A_ = Str3.IndexOf("下一页") + 3
-            Str3 = Str3.Substring(A_, Len(Str3) - A_)
+            If A_ > 2 Then Str3 = Str3.Substring(A_, Len(Str3) - A_)
         Next
 
         Dim Ss3$() = Str3.Split("#")

@@ -1,6 +1,7 @@
 Public Class MyCls
     Function MidUrl(ByVal URL As String) As String
         URL = Replace(URL, "http://", "")
+        URL = Replace(URL, "https://", "")
         Dim RightPosit = URL.IndexOf("/")
         If RightPosit > 0 Then URL = URL.Substring(0, RightPosit)
         Return URL
@@ -71,6 +72,8 @@ Public Class MyCls
         Dim a As Integer
         Dim b As String
         b = GetBody("http://zz.webtools.example/ajax/ajax.php?type=10&domain=" & url)
+        ' A failed request gives Nothing, and the lookup could not be made.
+        If b Is Nothing Then Return rs
         ' Both separators are mapped to "#" so one split yields the fields in order.
         b = b.Replace("|-_solvofen_-|", "#")
         b = b.Replace("<br />", "#")
@@ -96,8 +99,9 @@ Public Class MyCls
             End Select
             b = b & ba(a) & vbCrLf
         Next
-        ' A "-" in the second field means the lookup found nothing, so the built text is dropped.
-        If InStr(ba(1), "-") > 0 Then Return "该域名无法查询"
+        ' A missing second field, or a "-" in it, means the lookup found nothing, so the built text
+        ' is dropped.
+        If UBound(ba) < 1 OrElse InStr(ba(1), "-") > 0 Then Return "该域名无法查询"
         Return b
     End Function
     '反向链接
@@ -223,8 +227,9 @@ Public Class MyCls
         place1 = s.IndexOf("共约") + 2
         place2 = s.IndexOf("条结果", place1)
         s = s.Substring(place1, place2 - place1)
-        s = s.Replace("万", "")
-        Vale(11) = Val(s)
+        ' The count may be in units of 万 (ten thousand): "3.5万" is 35000.
+        s = s.Replace(",", "")
+        Vale(11) = Val(s) * If(InStr(s, "万") > 0, 10000, 1)
 
         Return Vale
     End Function

@@ -3,6 +3,7 @@
 ' Navigate fetches the page over HTTP and Document.Body.InnerText gives its text without tags.
 
 Public Class WebBrowser
+    Inherits System.ComponentModel.Component
     Public Class Element
         Public InnerText As String
     End Class

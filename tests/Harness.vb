@@ -109,6 +109,9 @@ Public Module Program
         Return Run(Function() List.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(S) S.Text).ToArray()).ToArray())
     End Function
 
+    ''' <summary>A file that no one can create, not even root: /proc takes no new files.</summary>
+    Public Const Unwritable As String = "/proc/export.txt"
+
     ''' <summary>A path for a file that a test writes, not there yet.</summary>
     Public Function NewFile() As String
         Return IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
@@ -131,8 +134,14 @@ Public Class Window
         Run(Sub() Box.Text = Text)
     End Sub
 
-    ''' <summary>Clicks an export button, saves to a new file through its dialog, answers the message, and returns what was written.</summary>
+    ''' <summary>
+    ''' Clicks an export button and saves to a place that can't be written, which the message must
+    ''' say; then saves to a new file through its dialog, answers the message, and returns what was written.
+    ''' </summary>
     Public Function Export(ByVal Button As Button) As String
+        Click(Button)
+        Choose(F.SaveFileDialog1, Unwritable)
+        Assert.Equal("未能导出到" & Chr(34) & Unwritable & Chr(34), Answer())
         Dim Path As String = NewFile()
         Click(Button)
         Choose(F.SaveFileDialog1, Path)
@@ -143,5 +152,57 @@ Public Class Window
     ''' <summary>Waits until the status box shows Status and, where given, the lookup has enabled its button again.</summary>
     Public Sub WaitStatus(ByVal Box As Control, ByVal Status As String, Optional ByVal Again As Button = Nothing)
         WaitFor(Function() Read(Box) = Status AndAlso (Again Is Nothing OrElse Run(Function() Again.Enabled)))
+    End Sub
+End Class
+
+''' <summary>
+''' A proxy in front of the stand-in server, set as the program's proxy while it lives. It holds back
+''' each request whose address Held picks until Release, so a test can finish one lookup while
+''' another still waits for its answer.
+''' </summary>
+Public Class Gate
+    Implements IDisposable
+    Private ReadOnly Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Private ReadOnly Server As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+    Private ReadOnly Opened As New Threading.ManualResetEvent(False)
+    ''' <summary>Set once a request is held.</summary>
+    Public ReadOnly Holding As New Threading.ManualResetEvent(False)
+
+    Public Sub New(ByVal Held As Func(Of String, Boolean))
+        Listener.Start()
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", CType(Listener.LocalEndpoint, Net.IPEndPoint).Port)
+        Listener.BeginAcceptTcpClient(AddressOf Accept, Held)
+    End Sub
+
+    Private Sub Accept(ByVal Result As IAsyncResult)
+        Dim Held As Func(Of String, Boolean) = CType(Result.AsyncState, Func(Of String, Boolean))
+        Dim Client As Net.Sockets.TcpClient = Listener.EndAcceptTcpClient(Result)
+        Listener.BeginAcceptTcpClient(AddressOf Accept, Held)
+        ' A request that the server can't answer ends with the connection closed, as a failed fetch.
+        Try
+            Using Client
+                Dim Stream As Net.Sockets.NetworkStream = Client.GetStream()
+                Dim Head As String = ""
+                Do Until Head.EndsWith(vbCrLf & vbCrLf)
+                    Head &= ChrW(Stream.ReadByte())
+                Loop
+                Dim Url As String = Head.Split(" "c)(1)
+                If Held(Url) Then Holding.Set() : Opened.WaitOne()
+                Dim Body() As Byte = New Net.WebClient With {.Proxy = Server}.DownloadData(Url)
+                Dim Header() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: " & Body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                Stream.Write(Header, 0, Header.Length)
+                Stream.Write(Body, 0, Body.Length)
+            End Using
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub Release()
+        Opened.Set()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Net.WebRequest.DefaultWebProxy = Server
+        Release()
     End Sub
 End Class

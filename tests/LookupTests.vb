@@ -1,5 +1,12 @@
 <Collection("Program")>
 Public Class LookupTests
+    ''' <summary>The backlink count that Youdao's page shows for Domain, read as a user reads it: 万 is ten thousand.</summary>
+    Private Shared Function YoudaoLinks(ByVal Domain As String) As String
+        Dim Page As String = New Net.WebClient With {.Encoding = Text.Encoding.UTF8}.DownloadString("http://www.youdao.com/search?q=link:" & Domain)
+        Dim Shown As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(Page, "共约([\d,.]+)(万?)条结果")
+        Return CStr(CDbl(Shown.Groups(1).Value.Replace(",", "")) * If(Shown.Groups(2).Value = "万", 10000, 1))
+    End Function
+
     <Fact>
     Public Sub SiteOverviewGathersEveryFigureAndExportsThem()
         Dim W As New Window
@@ -20,11 +27,27 @@ Public Class LookupTests
         Assert.StartsWith("域名：www.example.com" & vbCrLf, W.Read(W.F.TextBox44))
         Dim Counts As String() = Cells(W.F.ListView7).Single()
         Assert.All(Counts.Skip(1), Sub(Pair) Assert.Matches("^\d+/\d+$", Pair))
+        Assert.EndsWith("/" & YoudaoLinks("www.example.com"), Counts(6))
 
         Dim Text As String = W.Export(W.F.Button35)
         Assert.StartsWith("域名： www.example.com" & vbCrLf, Text)
         Assert.Contains("1、流量统合排名    当日排名：" & Alexa(0)(2) & "    排名变化：", Text)
         Assert.Contains("有道 收录/反链：" & Counts(6), Text)
+    End Sub
+
+    <Fact>
+    Public Sub SiteOverviewSaysWhenTheWhoisRecordCannotBeHad()
+        Dim W As New Window
+        W.Click(W.F.Button1)
+        ' The stand-in's services fail for .test names; its whois has no fields for a name without a dot.
+        W.Type(W.F.TextBox38, "www.example.test")
+        W.Click(W.F.Button34)
+        W.WaitStatus(W.F.TextBox37, "该网站没有提交Alexa信息,无法查询...", W.F.Button34)
+        Assert.Equal("无法查询", W.Read(W.F.TextBox44))
+        W.Type(W.F.TextBox38, "localhost")
+        W.Click(W.F.Button34)
+        W.WaitStatus(W.F.TextBox37, "查询完成...", W.F.Button34)
+        Assert.Equal("该域名无法查询", W.Read(W.F.TextBox44))
     End Sub
 
     <Fact>
@@ -40,6 +63,26 @@ Public Class LookupTests
         Assert.True(Links.Count() >= 2)
         Assert.All(Links, Sub(L) Assert.Matches("^URL：www\.[a-z]+\.com   PR值：\d+$", L))
         Assert.Equal(BatchResult, W.Read(W.F.TextBox18))
+    End Sub
+
+    <Fact>
+    Public Sub BatchPRFinishingDuringALinkCheckKeepsToItsOwnBox()
+        Dim W As New Window
+        ' The link check's PR query is held back until the batch query has finished.
+        Using Gate As New Gate(Function(Url) Url.StartsWith("http://pr.chaxun.la/") And Not Url.Contains("example.net"))
+            W.Click(W.F.Button2)
+            W.Type(W.F.TextBox20, "www.example.com")
+            W.Click(W.F.Button29)
+            Gate.Holding.WaitOne()
+            W.Click(W.F.Button3)
+            W.Type(W.F.RichTextBox1, "www.example.net")
+            W.Click(W.F.Button27)
+            W.WaitStatus(W.F.TextBox19, "查询完成", W.F.Button27)
+            Assert.Matches("^URL：www.example.net   PR值：\d+\r\n", W.Read(W.F.TextBox18))
+            Gate.Release()
+            W.WaitStatus(W.F.TextBox21, "检查完成", W.F.Button29)
+            Assert.Matches("^URL：www\.[a-z]+\.com   PR值：", W.Read(W.F.TextBox16))
+        End Using
     End Sub
 
     <Fact>
@@ -69,7 +112,9 @@ Public Class LookupTests
             Assert.Matches("^手机\S+ - www\.[a-z]+\.com$", Titles(I)(2))
         Next
         Dim Related As String() = Run(Function() W.F.CheckedListBox2.Items.Cast(Of String).ToArray())
-        Assert.Contains(Related, Function(K) K.StartsWith("手机") And K.Length > 2)
+        ' The five related searches of the keyword, then the five of each of them.
+        Assert.Equal(30, Related.Length)
+        Assert.All(Related, Sub(K) Assert.Matches("^手机\S+$", K))
         Run(Sub() W.F.CheckBox3.Checked = True)
         Assert.Equal(Related.Length, Run(Function() W.F.CheckedListBox2.CheckedItems.Count))
         Run(Sub() W.F.CheckBox4.Checked = True)
@@ -95,6 +140,7 @@ Public Class LookupTests
             Assert.All(Row.Skip(2), Sub(N) Assert.Matches("^\d+$", N))
             Assert.Contains(Row.Skip(2), Function(N) N <> "0")
         Next
+        Assert.Equal(YoudaoLinks("www.example.com"), Cells(W.F.ListView5)(0)(7))
         Dim Text As String = W.Export(W.F.Button32)
         Assert.StartsWith("1  查询域名：www.example.com  百度收录：" & Cells(W.F.ListView4)(0)(2) & "  必应收录：", Text)
         Assert.Contains("有道反链：" & Cells(W.F.ListView5)(0)(7) & vbCrLf, Text)
@@ -114,6 +160,11 @@ Public Class LookupTests
         W.Click(W.F.Button33)
         W.WaitStatus(W.F.TextBox35, "查询完成")
         Assert.Equal("百度排名100位没有出现", W.Read(W.F.TextBox36))
+        ' The rank service fails for .test names on the stand-in.
+        W.Type(W.F.TextBox34, "www.sample-site.test")
+        W.Click(W.F.Button33)
+        W.WaitStatus(W.F.TextBox35, "查询完成")
+        Assert.Equal("查询失败", W.Read(W.F.TextBox36))
     End Sub
 
     <Fact>
@@ -140,5 +191,9 @@ Public Class LookupTests
         W.Click(W.F.Button37)
         Assert.Matches("^百度权重：\d+$", W.Read(W.F.Label34))
         Assert.Equal("www.example.com", W.Read(W.F.TextBox48))
+        W.Type(W.F.TextBox48, "https://www.example.org/")
+        W.Click(W.F.Button37)
+        Assert.Matches("^百度权重：\d+$", W.Read(W.F.Label34))
+        Assert.Equal("www.example.org", W.Read(W.F.TextBox48))
     End Sub
 End Class

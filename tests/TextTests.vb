@@ -27,8 +27,11 @@ Public Class TextTests
         Assert.Equal(MD5("中文").ToUpper(), W.Read(W.F.TextBox28))
         Run(Sub() W.F.CheckBox6.Checked = True)
         Assert.Equal(MD5("中文").Substring(8, 16).ToUpper(), W.Read(W.F.TextBox27))
+        Dim Base64 As String = W.Read(W.F.TextBox30)
         Run(Sub() W.F.CheckBox7.Checked = True)
         Assert.Equal("中文", W.Read(W.F.TextBox30))
+        Run(Sub() W.F.CheckBox7.Checked = False)
+        Assert.Equal(Base64, W.Read(W.F.TextBox30))
     End Sub
 
     <Fact>

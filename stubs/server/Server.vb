@@ -68,6 +68,8 @@ Module Server
     ''' <summary>The answer for one request, by host and path; Nothing for a path no service has.</summary>
     Private Function Reply(ByVal Url As Uri, ByVal Query As String, ByRef ContentType As String) As String
         Dim Path As String = Url.AbsolutePath
+        ' Names under the reserved .test domain stand for a service that fails: it answers 404.
+        If Text.RegularExpressions.Regex.IsMatch(Uri.UnescapeDataString(Path & "?" & Query), "\.test\b") Then Return Nothing
         Select Case Url.Host
             Case "icp.siter.cn"
                 Return Filing(Param(Query, "icp"))
@@ -106,9 +108,10 @@ Module Server
                 Return Page(P, "共有<strong>" & Count("yahoo", P) & "</strong>个结果")
             Case "www.youdao.com"
                 Dim Q As String = Param(Query, "q")
-                ' The program strips only "万" from the backlink count, so that one has no commas.
+                ' Backlink counts of ten thousand and more are shown in units of 万, as "12.3万".
                 Dim N As String = Count("youdao", Q)
-                Return Page(Q, "共约" & If(Q.StartsWith("link:"), N.Replace(",", ""), N) & "条结果")
+                If Q.StartsWith("link:") AndAlso Val(N.Replace(",", "")) >= 10000 Then N = Format(Val(N.Replace(",", "")) / 10000, "#,##0.#") & "万"
+                Return Page(Q, "共约" & N & "条结果")
             Case "pr.chaxun.la"
                 Return Chaxun(Param(Query, "q"))
             Case "tool.webmaster-helper.example"
@@ -223,6 +226,7 @@ Module Server
 
     Private Function Whois(ByVal Domain As String) As String
         If Missing(Domain) Then Return Domain & "<br />-<br />-<br />-<br />-<br />-<br />-"
+        If Not Domain.Contains(".") Then Return "查询的域名格式不正确"
         Dim Server As String = If(Domain.EndsWith(".cn"), "whois.cnnic.cn", "whois.internic.net")
         Dim Reg As Date = Registered(Domain)
         Return Domain & "<br />" & Server & "<br />clientTransferProhibited<br />" & Format(Reg, "yyyy-MM-dd") & "<br />" & _
@@ -279,14 +283,13 @@ Module Server
                 Suffix(Num(Words & I, Suffix.Length)) & " - " & Site & "</a></h3>" & _
                 "<span class=""g"">" & Site & "</span> <a href=""http://cache.baidu.com/c?u=" & Site & """ target=""_blank"" class=""m"">百度快照</a>" & vbCrLf
         Next
-        ' The related searches follow the link to the next page, as the program reads them.
-        Dim Related As String = "<th><a href=""/s?wd=" & Uri.EscapeDataString(Words) & "&pn=10"">下一页</a></th>"
+        Dim Related As String = ""
         For I As Integer = 0 To 4
             Dim Term As String = Words & Suffix((Num(Words, Suffix.Length) + I) Mod Suffix.Length)
             Related &= "<th><a href=""/s?wd=" & Uri.EscapeDataString(Term) & """>" & Term & "</a></th>"
         Next
         Return Page(Words & "_百度搜索", Results & "<div id=""rs""><table cellpadding=""0""><tr><th rowspan=""2"" class=""tt"">相关搜索</th>" & _
-            Related & "</tr></table></div>")
+            Related & "</tr></table></div>" & "<p id=""page""><a href=""/s?wd=" & Uri.EscapeDataString(Words) & "&pn=10"">下一页</a></p>")
     End Function
 
     ''' <summary>The batch PR page: a toolbar link per domain, the domain being the first word of each line.</summary>
