@@ -48,9 +48,7 @@ Public Class DomainTests
         Assert.True(Names.Length >= 10)
         Assert.All(Names, Sub(Name) Assert.Matches("^[a-z]+\d+\.(com\.|net\.)?cn$", Name))
 
-        W.Click(W.F.Button15)
-        Choose(W.F.SaveFileDialog1, Unwritable)
-        Assert.Equal("未能导出到" & Chr(34) & Unwritable & Chr(34), Answer())
+        W.ExportFails(W.F.Button15)
         Dim Path As String = NewFile()
         W.Click(W.F.Button15)
         Dialog("DialogForm")

@@ -134,14 +134,19 @@ Public Class Window
         Run(Sub() Box.Text = Text)
     End Sub
 
-    ''' <summary>
-    ''' Clicks an export button and saves to a place that can't be written, which the message must
-    ''' say; then saves to a new file through its dialog, answers the message, and returns what was written.
-    ''' </summary>
-    Public Function Export(ByVal Button As Button) As String
+    ''' <summary>Clicks an export button and saves to a place that can't be written, which the message must say.</summary>
+    Public Sub ExportFails(ByVal Button As Button)
         Click(Button)
         Choose(F.SaveFileDialog1, Unwritable)
         Assert.Equal("未能导出到" & Chr(34) & Unwritable & Chr(34), Answer())
+    End Sub
+
+    ''' <summary>
+    ''' Checks that an export to a place that can't be written says so; then saves to a new file through
+    ''' its dialog, answers the message, and returns what was written.
+    ''' </summary>
+    Public Function Export(ByVal Button As Button) As String
+        ExportFails(Button)
         Dim Path As String = NewFile()
         Click(Button)
         Choose(F.SaveFileDialog1, Path)
