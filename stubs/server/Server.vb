@@ -110,7 +110,8 @@ Module Server
                 Dim Q As String = Param(Query, "q")
                 ' Backlink counts of ten thousand and more are shown in units of 万, as "12.3万".
                 Dim N As String = Count("youdao", Q)
-                If Q.StartsWith("link:") AndAlso Val(N.Replace(",", "")) >= 10000 Then N = Format(Val(N.Replace(",", "")) / 10000, "#,##0.#") & "万"
+                Dim Found As Double = Val(N.Replace(",", ""))
+                If Q.StartsWith("link:") AndAlso Found >= 10000 Then N = Format(Found / 10000, "#,##0.#") & "万"
                 Return Page(Q, "共约" & N & "条结果")
             Case "pr.chaxun.la"
                 Return Chaxun(Param(Query, "q"))
