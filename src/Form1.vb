@@ -232,6 +232,8 @@ Partial Public Class Form1
         Next
 
         ' A "-" in the whois server field marks a domain the service could not look up.
+        ' A failed request ends here too: Ss(1) then throws, and On Error Resume Next runs the If's
+        ' first branch.
         If InStr(Ss(1), "-") > 0 Then
             TextBox5.Text = "该域名无法查询"
             TextBox4.Text = ""
