@@ -81,7 +81,7 @@ Partial Public Class Form1
         Dim ed_xx As String = ""
         For i As Integer = 0 To RichTextBox1.Lines.Length - 1
             If RichTextBox1.Lines(i).Length > 2 Then
-                ed_xx &= MyCls1.MidUrl(RichTextBox1.Lines(i).ToString) & "%0D%0A"
+                ed_xx &= MyCls1.MidUrl(RichTextBox1.Lines(i)) & "%0D%0A"
             End If
         Next
         ' Each kept line was joined with an encoded CRLF ("%0D%0A"), so this cuts the trailing

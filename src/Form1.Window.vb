@@ -37,21 +37,21 @@ Partial Public Class Form1
     ''' Rewords TextBox45. It cuts the text into chunks, swaps each chunk for a randomly picked
     ''' match from YC, and shows the result in TextBox46.
     ''' </summary>
-    Private Sub Button36_Click_1(sender As Object, e As EventArgs) Handles Button36.Click
+    Private Sub Button36_Click(sender As Object, e As EventArgs) Handles Button36.Click
         On Error Resume Next
         ' Spaces are removed first so the breaks inserted below are the only separators.
         TextBox45.Text = TextBox45.Text.Replace(" ", "")
-        Dim str As Integer
+        Dim lastSpace As Integer
         Dim c As Integer
         Dim temp As String = TextBox45.Text
         Dim n As Integer
         Dim rnd As New Random
         Dim r As Integer
         For n = 1 To temp.Length
-            str = temp.LastIndexOf(" ")
+            lastSpace = temp.LastIndexOf(" ")
             ' Stops once three or fewer characters follow the last space. Before any space is
             ' inserted, a text shorter than four characters is left whole.
-            If temp.Length - str < 5 Then Exit For
+            If temp.Length - lastSpace < 5 Then Exit For
             ' r is 3 to 5. Because c lands on the space just inserted, the first chunk holds r
             ' characters and later ones hold r - 1. For example, "abcdefghij" with r = 3, 4, 3
             ' becomes "abc def gh ij".
@@ -96,9 +96,8 @@ Partial Public Class Form1
                     End If
                 Next
                 ' The run's one generator: generators made in the same tick would repeat their picks.
-                Dim sRand As Random = rnd
                 Dim iRn As Integer
-                iRn = sRand.Next(List.Count)
+                iRn = rnd.Next(List.Count)
                 sv = List(iRn)
                 ' A chunk with no match is kept as it was.
                 If Ifind = 0 Then
@@ -138,7 +137,7 @@ Partial Public Class Form1
                 '关键词
                 For i = 0 To ListView6.Items.Count - 1
                     ' Each ListView6 row needs subitems 1 to 9. Column 0 is not written.
-                    Print(1, CStr(i + 1) & "、" & ListView6.Items(i).SubItems(1).Text & _
+                    Print(1, (i + 1) & "、" & ListView6.Items(i).SubItems(1).Text & _
                           "    当日排名：" & ListView6.Items(i).SubItems(2).Text & _
                           "    排名变化：" & ListView6.Items(i).SubItems(3).Text & _
                            "    一周排名：" & ListView6.Items(i).SubItems(4).Text & _
@@ -172,14 +171,14 @@ Partial Public Class Form1
         On Error Resume Next
         Dim cls As MyCls = New MyCls
         TextBox48.Text = cls.MidUrl(TextBox48.Text)
-        Dim svaddr As String = cls.GetBody("http://tool.zbole.com/baidu/" & TextBox48.Text & "/") '不建议使用没结果再用别的搜索引擎
-        ' InStr is 1-based and the marker is five characters long, so ata1 points just past it.
-        ' The score is the text up to the next "-", so "百度权重为3-" gives "3".
-        Dim ata1 As Integer = InStr(svaddr, "百度权重为") + 5
-        ' No marker, or no page at all, leaves ata1 at 5, and no weight is shown.
-        If ata1 = 5 Then Label34.Text = "百度权重：-" : Exit Sub
-        Dim ata2 As Integer = InStr(ata1, svaddr, "-", CompareMethod.Text)
-        Label34.Text = "百度权重：" & Mid(svaddr, ata1, ata2 - ata1)
+        Dim body As String = cls.GetBody("http://tool.zbole.com/baidu/" & TextBox48.Text & "/") '不建议使用没结果再用别的搜索引擎
+        ' InStr is 1-based and the marker is five characters long, so weightStart points just past
+        ' it. The score is the text up to the next "-", so "百度权重为3-" gives "3".
+        Dim weightStart As Integer = InStr(body, "百度权重为") + 5
+        ' No marker, or no page at all, leaves weightStart at 5, and no weight is shown.
+        If weightStart = 5 Then Label34.Text = "百度权重：-" : Exit Sub
+        Dim weightEnd As Integer = InStr(weightStart, body, "-", CompareMethod.Text)
+        Label34.Text = "百度权重：" & Mid(body, weightStart, weightEnd - weightStart)
     End Sub
 
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click

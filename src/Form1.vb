@@ -39,7 +39,7 @@ Partial Public Class Form1
 
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         On Error Resume Next
-        If TextBox6.Text.Length < 5 Then MsgBox("空域名列表，不能查询！", 0, "提示") : Exit Sub
+        If TextBox6.Text.Length < 5 Then MsgBox("空域名列表，不能查询！", MsgBoxStyle.OkOnly, "提示") : Exit Sub
         TextBox2.Text = "正在查询备案信息,请耐心等候..."
         ' The button stays disabled until PLBA finishes, so only one batch runs at a time.
         Button23.Enabled = False
@@ -145,8 +145,8 @@ Partial Public Class Form1
             Next
             FileClose(1)
             ' Any failed line above, from opening the file to the last row, leaves Err set.
-            If Err.Number <> 0 Then MsgBox("未能导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示") : Exit Sub
-            MsgBox("已经成功导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示")
+            If Err.Number <> 0 Then MsgBox("未能导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), MsgBoxStyle.OkOnly, "提示") : Exit Sub
+            MsgBox("已经成功导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), MsgBoxStyle.OkOnly, "提示")
         End If
     End Sub
 
@@ -262,7 +262,6 @@ Partial Public Class Form1
 
     Private Sub UrlDelTimer()
         On Error Resume Next
-        Dim Sc As New MyCls
         Dim A_%, L_%
         Dim objXMLHTTP = CreateObject("MSXML2.ServerXMLHTTP")
         Dim Str$
@@ -290,11 +289,11 @@ Partial Public Class Form1
 
     End Sub
     Private Function ByteToStr(ByVal Dat() As Byte) As String
-        Dim Chartset$ = LCase(System.Text.Encoding.Default.GetString(Dat))
+        Dim Body$ = LCase(System.Text.Encoding.Default.GetString(Dat))
         ' The bytes are decoded again as UTF-8 when the default-code-page text mentions "utf-8"
         ' anywhere after its first character.
-        If Chartset.IndexOf("utf-8") > 0 Then Chartset = System.Text.Encoding.GetEncoding("UTF-8").GetString(Dat)
-        ByteToStr = Chartset
+        If Body.IndexOf("utf-8") > 0 Then Body = System.Text.Encoding.GetEncoding("UTF-8").GetString(Dat)
+        ByteToStr = Body
     End Function
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -401,8 +400,8 @@ Partial Public Class Form1
                 Print(1, TextBox10.Text)
                 FileClose(1)
                 ' Any failed line above, from opening the file to the last row, leaves Err set.
-                If Err.Number <> 0 Then MsgBox("未能导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示") : Exit Sub
-                MsgBox("已经成功导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), 0, "提示")
+                If Err.Number <> 0 Then MsgBox("未能导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), MsgBoxStyle.OkOnly, "提示") : Exit Sub
+                MsgBox("已经成功导出到" & Chr(34) & SaveFileDialog1.FileName & Chr(34), MsgBoxStyle.OkOnly, "提示")
             End If
         End If
     End Sub
@@ -412,8 +411,8 @@ Partial Public Class Form1
     '*******************************************
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         On Error Resume Next
-        If TextBox12.Text.Length < 6 Then MsgBox("请输入正确的域名！", 0, "提示") : Exit Sub
-        If TextBox13.Text.Length < 1 Then MsgBox("不能查询空关键词！", 0, "提示") : Exit Sub
+        If TextBox12.Text.Length < 6 Then MsgBox("请输入正确的域名！", MsgBoxStyle.OkOnly, "提示") : Exit Sub
+        If TextBox13.Text.Length < 1 Then MsgBox("不能查询空关键词！", MsgBoxStyle.OkOnly, "提示") : Exit Sub
         Dim Sc As New MyCls
         TextBox12.Text = Sc.MidUrl(TextBox12.Text)
         TextBox11.Text = ""
@@ -558,7 +557,6 @@ Partial Public Class Form1
             If Ss3(I) <> "/" And Ss3(I).Length >= MinLen Then CheckedListBox2.Items.Add(Ss3(I))
         Next
 
-        Dim SI$
         Str = Sc.GetBody("http://www.baidu.com/s?rn=100&wd=" & GB2312(TextBox15.Text))
         ' 16 is the length of the quoted target attribute marker, so A_ starts just past it.
         A_ = Str.IndexOf("""target=""_blank""") + 16
@@ -572,7 +570,6 @@ Partial Public Class Form1
 
         Dim Sx() = Str.Split(vbCrLf)
         Str = ""
-        SI = TextBox15.Text
 
         Dim AA As ListViewItem
         For I = 0 To UBound(Sx) - 1

@@ -29,9 +29,7 @@ Public Class MyCls
         Return Body
     End Function
     Private Function UTF_8(ByVal Dat() As Byte) As String
-        Dim Body As String
-        Body = System.Text.Encoding.GetEncoding("UTF-8").GetString(Dat)
-        Return Body
+        Return System.Text.Encoding.GetEncoding("UTF-8").GetString(Dat)
     End Function
     Function GetBody(ByVal URL As String) As String
         On Error Resume Next
@@ -55,14 +53,10 @@ Public Class MyCls
     End Function
 
     Function GetPR(ByVal URL As String) As String
-        Dim PR As String = "0"
-        Dim Body As String = GetBody("http://zz.webtools.example/ajax/ajax.php?type=1&domain=" & URL)
-        Return Body
+        Return GetBody("http://zz.webtools.example/ajax/ajax.php?type=1&domain=" & URL)
     End Function
     Function SoGoPR(ByVal URL As String) As String
-        Dim PR As String = "0"
-        Dim Body As String = GetBody("http://zz.webtools.example/ajax/ajax.php?type=5&domain=" & URL)
-        Return Body
+        Return GetBody("http://zz.webtools.example/ajax/ajax.php?type=5&domain=" & URL)
     End Function
     '域名Whois查询
     Public Function Whios(ByVal url As String) As String
